@@ -797,13 +797,12 @@ LabV3:
     ''' 正则查找 找到时DoneSLine(调用前存放替换内容)成为把所有匹配替换后的文本
     ''' </summary>
     ''' <param name="Found">是否匹配</param>
-    ''' <param name="WholeText">整个文本 ^和$按行匹配</param>
+    ''' <param name="WholeText">整个文本 只查找不替换</param>
     Public Sub SearchStr(ByVal Str As String, ByVal Pattern As String, ByRef Found As Boolean, ByVal IgnoreCase As Boolean, ByVal WholeText As Boolean, ByVal SearchType As Integer)
         Dim Opt As System.Text.RegularExpressions.RegexOptions
         If IgnoreCase Then Opt = System.Text.RegularExpressions.RegexOptions.IgnoreCase
-        If WholeText Then Opt = Opt Or System.Text.RegularExpressions.RegexOptions.Multiline
         Found = System.Text.RegularExpressions.Regex.IsMatch(Str, Pattern, Opt)
-        If Found Then DoneSLine = System.Text.RegularExpressions.Regex.Replace(Str, Pattern, DoneSLine, Opt)
+        If Found And Not WholeText Then DoneSLine = System.Text.RegularExpressions.Regex.Replace(Str, Pattern, DoneSLine, Opt)
     End Sub
     ''' <summary>
     ''' 检测是否已经安装了Office(代码中sGrpSubKey(要检测的键值))

@@ -55,6 +55,8 @@ Public Class FMain
             End Select
             Done += 1
         Next
+        '同ReadTxt 停止后不留待处理的中断
+        Abort = False
         Text = Tag & "   已处理" & Done & "个文件，删除" & DelC & "个文件"
     End Sub
 End Class
