@@ -78,8 +78,7 @@ Public Class DeleteTests
         Check("ChContEx", Unless)
         F.TDelete5.Text = "A SECRET"
         F.TDeleteW.Text = "8"
-        F.CmbReplType.SelectedIndex = 3
-        F.BStart.PerformClick()
+        Start(3)
         Assert.Equal({Remaining}, Directory.GetFiles(Src, "*.txt").Select(AddressOf Path.GetFileName))
         Assert.Empty(Directory.GetFiles(Out))
         Assert.EndsWith("已处理2个文件，删除1个文件", F.Text)

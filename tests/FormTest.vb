@@ -45,10 +45,14 @@ Public MustInherit Class FormTest
     ''' <summary>Runs the operation over a.txt holding these lines and returns its output, with LF line ends.</summary>
     Protected Function Run(ByVal Op As Integer, ByVal ParamArray Lines As String()) As String
         Source("a.txt", Lines)
-        F.CmbReplType.SelectedIndex = Op
-        F.BStart.PerformClick()
+        Start(Op)
         Return Output("a.txt")
     End Function
+
+    Protected Sub Start(ByVal Op As Integer)
+        F.CmbReplType.SelectedIndex = Op
+        F.BStart.PerformClick()
+    End Sub
 
     Protected Function Output(ByVal Name As String) As String
         Return File.ReadAllText(Path.Combine(Out, Name)).Replace(vbCrLf, vbLf)
