@@ -282,9 +282,9 @@ Module 通用
                                 SearchStr(LineStr, Rclo, Ret14, Not FMain.ChCase.Checked, False, 7) '不去查找正则匹配的插入
                                 If Ret14 Then LineStr = DoneSLine
                             ElseIf FMain.ChW.Checked Then
-                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, -1, Not FMain.ChCase.Checked)
+                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, -1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
                             Else
-                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, 1, Not FMain.ChCase.Checked)
+                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, 1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
                             End If
                         Next
                     End If
@@ -353,10 +353,10 @@ LineOver:
                 If FMain.ChVerticel.Checked Then
                     For B = 0 To C - 1
                         On Error Resume Next
-                        ' Row Fi takes a(Fi), a(Fi+C), a(Fi+2C) and so on. An index past the end
-                        ' raises an error and is padded with two tabs, so the columns stay
-                        ' aligned. With C = 4, row 0 is a(0), a(4), a(8) and one padding cell.
-                        TempSaveStr = TempSaveStr & a(Fi + C * B) & vbTab & vbTab
+                        ' Row Fi takes a(Fi), a(Fi+TRows), a(Fi+2*TRows) and so on. An index past
+                        ' the end raises an error and is padded with two tabs, so the columns stay
+                        ' aligned. With TRows 3 and C = 4, row 0 is a(0), a(3), a(6) and a(9).
+                        TempSaveStr = TempSaveStr & a(Fi + FMain.TRows.Text * B) & vbTab & vbTab
                         If Err.Number <> 0 Then
                             On Error Resume Next
                             TempSaveStr &= vbTab & vbTab
@@ -389,8 +389,9 @@ GoRT:
                     On Error Resume Next
                     TempSaveStr = TempSaveStr & a(Fi) & vbTab & vbTab
                     Rc += 1
-                    ' In horizontal mode TRows is the number of items per written row.
-                    If Rc >= Val(FMain.TRows.Text) Then
+                    ' In horizontal mode TRows is the number of items per written row; the
+                    ' last row is written with the items that are left.
+                    If Rc >= Val(FMain.TRows.Text) Or Fi = UBound(a) Then
                         Rc = 0
 OLEWrite:
                         On Error Resume Next
@@ -439,8 +440,8 @@ LabTR:
         ' only change the text line by line.
         Dim strText As String, BaseEndCode As System.Text.Encoding = System.Text.Encoding.Default, i As Integer
         If Endcodeing = "ANSI" Then
-            ' "ANSI" writes with Encoding.ASCII, so every character above 127 comes out as '?'.
-            BaseEndCode = System.Text.Encoding.ASCII
+            ' "ANSI" is the system's default code page.
+            BaseEndCode = System.Text.Encoding.Default
         ElseIf Endcodeing = "Unicode" Then
             BaseEndCode = System.Text.Encoding.Unicode
         ElseIf Endcodeing = "Unicode big endian" Then
@@ -706,10 +707,10 @@ LabTR:
                 Pos = InStr(HasDoneStr, FMain.TSpit.Text)
                 Do While (Pos <> 0)
                     FMain.Text = FMain.Tag & "  已分切" & B
-                    ' Each piece keeps the delimiter plus the one character after it. For example,
-                    ' "ab|cd|e" split on "|" gives "ab|c" first and leaves "d|e".
-                    CourrentStr = Left(HasDoneStr, Pos + Len(FMain.TSpit.Text))
-                    HasDoneStr = Mid(HasDoneStr, Pos + 1 + Len(FMain.TSpit.Text))
+                    ' Each piece ends with the delimiter. For example, "ab|cd|e" split on "|"
+                    ' gives "ab|" first and leaves "cd|e".
+                    CourrentStr = Left(HasDoneStr, Pos - 1 + Len(FMain.TSpit.Text))
+                    HasDoneStr = Mid(HasDoneStr, Pos + Len(FMain.TSpit.Text))
                     SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
                     B += 1
                     Pos = InStr(HasDoneStr, FMain.TSpit.Text)
@@ -937,9 +938,10 @@ LabV3:
             '倒
             If (FMain.ChRevert.Checked) Then
                 For i = 0 To L2
-                    ' The range is counted from the end with an offset of 2. With L2 = 10,
-                    ' TDelete2 = 1 and TDelete3 = 2, elements 6 and 7 are removed.
-                    If i >= (L2 - Val(FMain.TDelete3.Text) - 2) And i <= (L2 - Val(FMain.TDelete2.Text) - 2) Then
+                    ' The range is counted from the end; element L2 is the empty one after the
+                    ' last line break. With L2 = 10, TDelete2 = 1 and TDelete3 = 2, elements 8
+                    ' and 9, the last two lines, are removed.
+                    If i >= (L2 - Val(FMain.TDelete3.Text)) And i <= (L2 - Val(FMain.TDelete2.Text)) Then
                         Continue For
                     End If
                     HasDoneStr &= Row(i) & vbCrLf

@@ -7,6 +7,7 @@ Public Class ConvertTests
     <InlineData("Unicode", 1200)>
     <InlineData("Unicode big endian", 1201)>
     <InlineData("Utf-8", 65001)>
+    <InlineData("ANSI", 0)>
     Sub TextsAreWrittenInTheChosenEncoding(ByVal Name As String, ByVal CodePage As Integer)
         F.CmbEncode.SelectedItem = Name
         Source("a.txt", "中文")

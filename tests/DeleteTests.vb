@@ -19,6 +19,7 @@ Public Class DeleteTests
     <InlineData("Op6", False, "c|d|e")>
     <InlineData("Op6", True, "a|b|c")>
     <InlineData("Op7", False, "a|d|e")>
+    <InlineData("Op7", True, "a|b|e")>
     Sub FirstOrLastLinesOrARange(ByVal Op As String, ByVal FromEnd As Boolean, ByVal Expected As String)
         Check(Op)
         Check("ChRevert", FromEnd)

@@ -15,6 +15,7 @@ Public Class ReplaceTests
     End Sub
 
     <Theory>
+    <InlineData("cat", False, False, False, "dog cat cat")>
     <InlineData("cat", False, False, True, "Cat dog cat")>
     <InlineData("cat", True, False, True, "Cat dog dog")>
     <InlineData("c.t", False, True, False, "dog dog dog")>

@@ -4,6 +4,7 @@ Public Class SplitTests
     Private Sub Split(ByVal Way As Integer, ByVal Token As String, ByVal ParamArray Lines As String())
         F.CmbSplit.SelectedIndex = Way - 1
         F.TSToken.Text = Token
+        F.TSpit.Text = ","
         Source("a.txt", Lines)
         Start(5)
     End Sub
@@ -14,9 +15,10 @@ Public Class SplitTests
     End Function
 
     <Theory>
+    <InlineData(1, "ab,cd,e", "ab,|/cd,|/e||")>
     <InlineData(2, "1|2|3|4|5", "1|2||/3|4||/5|||")>
     <InlineData(3, "abcdefg", "abc|/def|/g||")>
-    Sub ByLinesOrCharacters(ByVal Way As Integer, ByVal Text As String, ByVal Expected As String)
+    Sub ByDelimiterLinesOrCharacters(ByVal Way As Integer, ByVal Text As String, ByVal Expected As String)
         Split(Way, If(Way = 2, "2", "3"), Text.Split("|"c))
         Assert.Equal(Expected.Replace("|", vbLf).Split("/"c), Pieces())
     End Sub
