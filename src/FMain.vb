@@ -34,11 +34,11 @@ Public Class FMain
         Abort = False
         SplitTye = CmbSplit.SelectedIndex + 1
         '先取得所有文件名 SaveTxt和MySpitTxt也会调用Dir
-        For Each Name As String In IO.Directory.GetFiles(LSrc.Text, "*.txt")
+        For Each FilePath As String In IO.Directory.GetFiles(LSrc.Text, "*.txt")
             Application.DoEvents()
             If Abort Then Exit For
-            SrcFile = LSrc.Text & "\" & IO.Path.GetFileName(Name)
-            DestFile = LOut.Text & "\" & IO.Path.GetFileName(Name)
+            SrcFile = LSrc.Text & "\" & IO.Path.GetFileName(FilePath)
+            DestFile = LOut.Text & "\" & IO.Path.GetFileName(FilePath)
             Select Case CmbReplType.SelectedIndex
                 Case 1
                     TxtConvertEncoding(SrcFile, DestFile, CmbEncode.Text)
