@@ -37,8 +37,9 @@ Public Class FMain
         For Each FilePath As String In IO.Directory.GetFiles(LSrc.Text, "*.txt")
             Application.DoEvents()
             If Abort Then Exit For
-            SrcFile = LSrc.Text & "\" & IO.Path.GetFileName(FilePath)
-            DestFile = LOut.Text & "\" & IO.Path.GetFileName(FilePath)
+            Dim FileName As String = IO.Path.GetFileName(FilePath)
+            SrcFile = LSrc.Text & "\" & FileName
+            DestFile = LOut.Text & "\" & FileName
             Select Case CmbReplType.SelectedIndex
                 Case 1
                     TxtConvertEncoding(SrcFile, DestFile, CmbEncode.Text)
