@@ -10,8 +10,8 @@ Public Class SplitTests
     End Sub
 
     ''' <summary>The pieces LOut\a\a_分割1.txt, _分割2.txt … in order.</summary>
-    Private Function Pieces() As String()
-        Return Directory.GetFiles(Path.Combine(Out, "a")).OrderBy(Function(P) P).Select(Function(P) File.ReadAllText(P).Replace(vbCrLf, vbLf)).ToArray()
+    Private Function Pieces() As IEnumerable(Of String)
+        Return Directory.GetFiles(Path.Combine(Out, "a")).OrderBy(Function(P) P)
     End Function
 
     <Theory>
@@ -20,7 +20,7 @@ Public Class SplitTests
     <InlineData(3, "abcdefg", "abc|/def|/g||")>
     Sub ByDelimiterLinesOrCharacters(ByVal Way As Integer, ByVal Text As String, ByVal Expected As String)
         Split(Way, If(Way = 2, "2", "3"), Text.Split("|"c))
-        Assert.Equal(Expected.Replace("|", vbLf).Split("/"c), Pieces())
+        Assert.Equal(Expected.Replace("|", vbLf).Split("/"c), Pieces().Select(Function(P) File.ReadAllText(P).Replace(vbCrLf, vbLf)))
     End Sub
 
     <Fact>
@@ -32,6 +32,6 @@ Public Class SplitTests
     <Fact>
     Sub BySizeInKB()
         Split(5, "1", New String("x"c, 2498))
-        Assert.Equal({1024L, 1024L, 452L}, Directory.GetFiles(Path.Combine(Out, "a")).OrderBy(Function(P) P).Select(Function(P) New FileInfo(P).Length))
+        Assert.Equal({1024L, 1024L, 452L}, Pieces().Select(Function(P) New FileInfo(P).Length))
     End Sub
 End Class
