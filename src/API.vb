@@ -846,10 +846,13 @@ LabV3:
         L2 = UBound(Row)
         If FMain.Op1.Checked Then '单空行删除
             For L1 = 0 To L2
-                If Not Trim(Row(L1)) = "" And Not Ly1 Then
+                ' Ly1 is set when the line before was blank, so the first blank line of each run
+                ' is dropped: a lone blank line goes and a longer run keeps one line less.
+                If Trim(Row(L1)) = "" And Not Ly1 Then
                     Ly1 = True
                 Else
                     HasDoneStr &= Row(L1) & vbCrLf
+                    Ly1 = Trim(Row(L1)) = ""
                 End If
             Next
         ElseIf FMain.OP2.Checked Then '末尾空行删除
@@ -860,7 +863,7 @@ LabV3:
                 End If
             Next
             For L1 = 0 To L2
-                If (Not L1 = Kks) Then
+                If L1 <= Kks Then
                     HasDoneStr &= Row(L1) & vbCrLf
                 End If
             Next
@@ -873,7 +876,7 @@ LabV3:
                 End If
             Next
             '处理最后一行 因为当l1=l2-1的时候L+1所在行不存在而溢出错误
-            If (Trim(Row(L2)) = "" And Not Trim(Row(L2 - 1)) = "") Or (Not Trim(Row(L2)) = "") Then
+            If (Trim(Row(L2)) = "" AndAlso L2 > 0 AndAlso Not Trim(Row(L2 - 1)) = "") Or (Not Trim(Row(L2)) = "") Then
                 HasDoneStr &= Row(L2) & vbCrLf
             End If
         ElseIf FMain.Op4.Checked Then '删除所有的空行

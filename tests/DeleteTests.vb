@@ -8,11 +8,16 @@ Public Class DeleteTests
     End Sub
 
     <Theory>
-    <InlineData("Op3", "a|||b", "a||b|||")>
-    <InlineData("Op5", "|a||b|", "a||b||")>
+    <InlineData("Op1", "a||b|||c|", "a|b||c||")>
+    <InlineData("OP2", "a||b|||", "a||b||")>
+    <InlineData("Op3", "a|||b|", "a||b|||")>
+    <InlineData("Op3", "a", "a||")>
+    <InlineData("Op5", "|a||b||", "a||b||")>
     Sub RunsOfBlankLinesOrHeadAndTailBlankLines(ByVal Op As String, ByVal Text As String, ByVal Expected As String)
         Check(Op)
-        Assert.Equal(Expected.Replace("|", vbLf), Run(3, Text.Split("|"c)))
+        File.WriteAllText(Path.Combine(Src, "a.txt"), Text.Replace("|", vbCrLf))
+        Start(3)
+        Assert.Equal(Expected.Replace("|", vbLf), Output("a.txt"))
     End Sub
 
     <Theory>
