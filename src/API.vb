@@ -1102,9 +1102,18 @@ LabV3:
                     On Error Resume Next
                     ' Each line is cut to the remaining budget, and the budget then shrinks by the
                     ' line's length. A budget of 10 with 4-character lines keeps 4, 4, then 2
-                    ' characters and stops. With ChByte the budget counts bytes, but Left still
-                    ' cuts characters.
-                    HasDoneStr &= Left(Row(L1), r2) & vbCrLf
+                    ' characters and stops. With ChByte the budget counts bytes, so Kks keeps the
+                    ' first characters whose bytes, summed in ll4, fit in it.
+                    Kks = r2
+                    If FMain.ChByte.Checked Then
+                        ll4 = 0
+                        For Kks = 1 To Len(Row(L1))
+                            ll4 += System.Text.Encoding.Default.GetByteCount(Mid(Row(L1), Kks, 1))
+                            If ll4 > r2 Then Exit For
+                        Next
+                        Kks -= 1
+                    End If
+                    HasDoneStr &= Left(Row(L1), Kks) & vbCrLf
                     r2 -= r1
                     If r2 <= 0 Then Exit For
                 Next

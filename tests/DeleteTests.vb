@@ -64,12 +64,12 @@ Public Class DeleteTests
 
     <Theory>
     <InlineData(False, "abcd|e")>
-    <InlineData(True, "中文字")>
+    <InlineData(True, "中")>
     Sub KeepTheFirstCharactersOrBytes(ByVal Bytes As Boolean, ByVal Expected As String)
         Check("Op18")
         Check("ChReserve")
         Check("ChByte", Bytes)
-        F.TDeleteW.Text = If(Bytes, "4", "5")
+        F.TDeleteW.Text = If(Bytes, "3", "5")
         Assert.Equal(Expected.Replace("|", vbLf) & vbLf & vbLf, Run(3, If(Bytes, "中文字", "abcd"), "efgh", "ijkl"))
     End Sub
 
