@@ -201,12 +201,13 @@ Module 通用
                                 End With
                             Else
                                 Rclo = "0"
-                                pos4Ret = ""
+                                pos4Ret = FMain.LVAdd.Items(Fi).SubItems(1).Text
                             End If
                             ' LVAdd line numbers are 1-based. LineNo counts the lines already
                             ' read, so the first line matches "1".
                             If (Rclo = LineNo + 1 Or FMain.ChAddAll.Checked) Then '实现一次多行
                                 '此处处理下插入数据条中置\r的情况
+                                SERds = False
                                 If InStr(pos4Ret, "\r") <> 0 Then
                                     SERds = True
                                     ' A "\r" anywhere in the inserted text is removed. It makes

@@ -11,7 +11,15 @@ Public Class InsertTests
     Sub EachRowGoesToItsLineAndBackslashRPutsItOnItsOwnLine()
         AddRow("2", "X")
         AddRow("3", "Y\r")
-        Assert.Equal("a" & vbLf & "X b" & vbLf & "Y" & vbLf & "c" & vbLf & vbLf, Run(2, "a", "b", "c"))
+        AddRow("4", "Z")
+        Assert.Equal("a" & vbLf & "X b" & vbLf & "Y" & vbLf & "c" & vbLf & "Z d" & vbLf & vbLf, Run(2, "a", "b", "c", "d"))
+    End Sub
+
+    <Fact>
+    Sub EveryLineGetsTheListedText()
+        AddRow("1", "X")
+        Check("ChAddAll")
+        Assert.Equal("X a" & vbLf & "X b" & vbLf & vbLf, Run(2, "a", "b"))
     End Sub
 
     <Fact>
