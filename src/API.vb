@@ -741,7 +741,7 @@ LabV3:
                 SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
                 B += 1
                 HasDoneStr = Mid(HasDoneStr, FMain.TSToken.Text + 1)
-                If HasDoneStr = vbCrLf Or Len(HasDoneStr) > 1 Then GoTo LabV3
+                If HasDoneStr = vbCrLf Or Len(HasDoneStr) > 0 Then GoTo LabV3
             Case 4
                 Fi = 1
                 Do

@@ -18,6 +18,7 @@ Public Class SplitTests
     <InlineData(1, "ab,cd,e", "ab,|/cd,|/e||")>
     <InlineData(2, "1|2|3|4|5", "1|2||/3|4||/5|||")>
     <InlineData(3, "abcdefg", "abc|/def|/g||")>
+    <InlineData(3, "abcdefgh", "abc|/def|/gh|/||")>
     Sub ByDelimiterLinesOrCharacters(ByVal Way As Integer, ByVal Text As String, ByVal Expected As String)
         Split(Way, If(Way = 2, "2", "3"), Text.Split("|"c))
         Assert.Equal(Expected.Replace("|", vbLf).Split("/"c), Pieces().Select(Function(P) File.ReadAllText(P).Replace(vbCrLf, vbLf)))
