@@ -538,7 +538,7 @@ LabTR:
                 End If
             Next
             If ArryMax < Val(FMain.TAdd4.Text) Then
-                HasDoneStr = FMain.TAdd1.Text & HasDoneStr & vbCrLf
+                HasDoneStr = FMain.TAdd1.Text & vbCrLf & HasDoneStr
             End If
         ElseIf FMain.OpAdd3.Checked Then
             '含有指定内容时加行
@@ -821,12 +821,18 @@ LabV3:
             k = Microsoft.Win32.Registry.CurrentUser
             Dim K1 As Microsoft.Win32.RegistryKey
             K1 = k.OpenSubKey(SubKey, False)
-            If Not K1 Is Nothing Then Return True
+            If Not K1 Is Nothing Then
+                K1.Close()
+                Return True
+            End If
         Else
             k = Microsoft.Win32.Registry.LocalMachine
             Dim K1 As Microsoft.Win32.RegistryKey
             K1 = k.OpenSubKey(SubKey, False)
-            If Not K1 Is Nothing Then Return True
+            If Not K1 Is Nothing Then
+                K1.Close()
+                Return True
+            End If
         End If
         Return False
     End Function
@@ -971,13 +977,13 @@ LabV3:
                     If Not FMain.ChContEx.Checked Then
                         On Error Resume Next
                         System.IO.File.Delete(sFileForDelete)
-                        DelC += 1
+                        If Err.Number = 0 Then DelC += 1
                     End If
                 Else
                     If FMain.ChContEx.Checked Then
                         On Error Resume Next
                         System.IO.File.Delete(sFileForDelete)
-                        DelC += 1
+                        If Err.Number = 0 Then DelC += 1
                     End If
                 End If
             Else
@@ -1126,14 +1132,14 @@ LabV3:
                     If r1 < Val(FMain.TDeleteW.Text) Then
                         On Error Resume Next
                         My.Computer.FileSystem.DeleteFile(sFileForDelete)
-                        DelC += 1
+                        If Err.Number = 0 Then DelC += 1
                     End If
                 Else
                     On Error Resume Next
                     If Len(s) < Val(FMain.TDeleteW.Text) Then
                         On Error Resume Next
                         My.Computer.FileSystem.DeleteFile(sFileForDelete)
-                        DelC += 1
+                        If Err.Number = 0 Then DelC += 1
                     End If
                 End If
             End If
