@@ -368,11 +368,8 @@ GoRT:
                     TempStrMW.WriteLine(TempSaveStr)
                     Select Case Err.Number
                         Case 61
-                            ' vbYesNo Or vbOKCancel is 4 Or 1 = 5, the Retry/Cancel button set.
-                            ' vbCritical Or vbQuestion is 16 Or 32 = 48, the exclamation icon.
                             ' Only Retry repeats the write.
-                            Pos = MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbCritical Or vbYesNo Or vbOKCancel Or vbQuestion, "消息")
-                            If Pos = vbRetry Then
+                            If MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbRetryCancel Or vbExclamation, "消息") = vbRetry Then
                                 GoTo GoRT '程序回到发生错误的那一行
                             Else
                                 GoTo LabTR
@@ -399,8 +396,7 @@ OLEWrite:
                         TempStrMW.WriteLine(TempSaveStr)
                         Select Case Err.Number
                             Case 61
-                                Pos = MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbCritical Or vbYesNo Or vbOKCancel Or vbQuestion, "消息")
-                                If Pos = vbRetry Then
+                                If MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbRetryCancel Or vbExclamation, "消息") = vbRetry Then
                                     GoTo OLEWrite '程序回到发生错误的那一行
                                 Else
                                     GoTo LabTR
@@ -415,8 +411,7 @@ OLENR:
                 TempStrMW.WriteLine(a(Fi))
                 Select Case Err.Number
                     Case 61
-                        Pos = MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbCritical Or vbYesNo Or vbOKCancel Or vbQuestion, "消息")
-                        If Pos = vbRetry Then
+                        If MsgBox(Left(strFilePath, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbRetryCancel Or vbExclamation, "消息") = vbRetry Then
                             GoTo OLENR '程序回到发生错误的那一行
                         Else
                             GoTo LabTR
@@ -479,8 +474,7 @@ GoRT:
             StrWriter.WriteLine(StrArry(i))
             Select Case Err.Number
                 Case 61
-                    Pos = MsgBox(Left(OutFile, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbCritical Or vbYesNo Or vbOKCancel Or vbQuestion, "消息")
-                    If Pos = vbRetry Then
+                    If MsgBox(Left(OutFile, 1) & "磁盘空间已满，请清理释放空间后重试保存！", vbRetryCancel Or vbExclamation, "消息") = vbRetry Then
                         GoTo GoRT
                     Else
                         GoTo LabTR
