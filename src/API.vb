@@ -37,8 +37,8 @@ Module 通用
     Public Declare Function MakeSureDirectoryPathExists Lib "imagehlp.dll " (ByVal DirPath As String) As Long
     Public Declare Function PathFileExists Lib "shlwapi" Alias "PathFileExistsA" (ByVal pszPath As String) As Long
     Public Enum LanguageTo
-        SimplifiedChinese = &H100
-        TraditionnalChinese = &H200
+        SimplifiedChinese = VbStrConv.SimplifiedChinese
+        TraditionnalChinese = VbStrConv.TraditionalChinese
     End Enum
     Private Declare Function LCMapString Lib "kernel32" Alias "LCMapStringA" (ByVal Locale As Integer, ByVal dwMapFlags As Integer, ByVal lpSrcStr As String, ByVal cchSrc As Integer, ByVal lpDestStr As String, ByVal cchDest As Integer) As Integer
     ' 计算字节长
@@ -55,11 +55,7 @@ Module 通用
     ''' <param name="TargetLanguage">目标语言</param>
     ''' <returns></returns>
     Public Function StrConv(ByVal inputStr As String, ByVal TargetLanguage As LanguageTo) As String
-        Dim convertString As String = String.Empty
-        ' These LanguageTo values are handed to Strings.StrConv as VbStrConv flags (&H100, &H200),
-        ' so they must keep these numbers.
-        convertString = Strings.StrConv(inputStr, TargetLanguage, 1033)
-        Return convertString
+        Return Strings.StrConv(inputStr, TargetLanguage, 1033)
     End Function
     ''' <summary>
     ''' 转 简体/繁体
@@ -69,18 +65,16 @@ Module 通用
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function SimpOrTradChinese(ByVal StrToConvert As String, Optional ByVal ConvertToSimpleChinese As Boolean = True) As String
-        Dim ConvertStr As String
         Dim ToStr As String
         Dim Buf As Long
-        ConvertStr = StrToConvert
         ' lstrlen is the ANSI lstrlenA, so Buf is a byte count in the system code page; for
         ' example, "中文" is 4 on a GBK system. The same count sizes the output buffer.
         Buf = lstrlen(StrToConvert)
         ToStr = Space(Buf)
         If ConvertToSimpleChinese = False Then
-            LCMapString(2052, &H4000000, ConvertStr, Buf, ToStr, Buf)
+            LCMapString(2052, &H4000000, StrToConvert, Buf, ToStr, Buf)
         Else
-            LCMapString(2052, &H2000000, ConvertStr, Buf, ToStr, Buf)
+            LCMapString(2052, &H2000000, StrToConvert, Buf, ToStr, Buf)
         End If
         SimpOrTradChinese = ToStr
     End Function
@@ -495,7 +489,7 @@ LabTR:
         Dim g As System.Text.Encoding = System.Text.Encoding.GetEncoding("big5")
         ' Converts to traditional characters first, then moves the GB2312 bytes to Big5 and
         ' decodes them.
-        Dim bin As Byte() = s.GetBytes(StrConv(source, 通用.LanguageTo.TraditionnalChinese))
+        Dim bin As Byte() = s.GetBytes(StrConv(source, LanguageTo.TraditionnalChinese))
         bin = System.Text.Encoding.Convert(s, g, bin)
         Return g.GetString(bin)
     End Function
@@ -663,7 +657,7 @@ LabTR:
     Public Function MySpitTxt(ByVal SourceStr As String, ByVal Filename As String, ByVal Outdir As String, Optional ByVal SplitTpye As Integer = 2) As Boolean
         '2 按分行请求分行 1指定符号分 3按字换的
         Dim Rc As Long, Fi As Long, FileLength As Long
-        Dim TempStr As String, a() As String, B As Long, CourrentStr As String, Ssr As String, i As Integer
+        Dim TempStr As String, a() As String, B As Long, CourrentStr As String, i As Integer
         Dim bData() As Byte
         Dim bFileStream, bFileStream2 As System.IO.FileStream
         Dim bBinaryReader As System.IO.BinaryReader
@@ -687,8 +681,7 @@ LabTR:
             If Dir(Outdir & "\" & Filename, vbDirectory) = "" Then
                 ' The trailing backslash makes MakeSureDirectoryPathExists create the last folder
                 ' as well.
-                Ssr = (Outdir & "\" & Filename & "\")
-                MakeSureDirectoryPathExists(Ssr)
+                MakeSureDirectoryPathExists(Outdir & "\" & Filename & "\")
             End If
             Outdir &= "\" & Filename & "\" & Filename & "_分割"
             If SplitTpye <> 5 And SplitTpye <> 1 Then
@@ -787,7 +780,7 @@ LabV3:
         ' simplified characters.
         Dim bin As Byte() = g.GetBytes(source) ' source是要转换的文本字符串
         bin = System.Text.Encoding.Convert(g, s, bin)
-        Return StrConv((s.GetString(bin)), LanguageTo.SimplifiedChinese)
+        Return StrConv(s.GetString(bin), LanguageTo.SimplifiedChinese)
     End Function
     ''' <summary>
     ''' 正则查找 找到时DoneSLine(调用前存放替换内容)成为把所有匹配替换后的文本
