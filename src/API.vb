@@ -91,10 +91,10 @@ Module 通用
     ''' <returns>空字符串，处理结果保存在HasDoneStr中</returns>
     ''' <remarks></remarks>
     Public Function ReadTxt(ByVal strFilePath As String, ByVal TempENG As String) As String
-        Dim LineNo As Long, Rc As Integer, i As Boolean, ii As Integer
-        Dim Ret14 As Boolean, SERds As Boolean
+        Dim LineNo As Long, Rc As Integer, AllUsed As Boolean, ii As Integer
+        Dim Found As Boolean, OwnLine As Boolean
         Dim Ld As Integer = 0
-        Dim Rclo As String, pos4Ret As String
+        Dim MatchStr As String, NewStr As String
         Dim LineStr As String '行内容
         Dim RtnStr As String = "" '末行内容
         ' This always returns "". The processed text is left in HasDoneStr, with each line
@@ -184,59 +184,59 @@ Module 通用
                 End If
             ElseIf ReadType = "读取文件" Then
                 If FMain.CmbReplType.SelectedIndex = 2 Then
-                    If Not i Or FMain.ChAddAll.Checked Then
+                    If Not AllUsed Or FMain.ChAddAll.Checked Then
                         '此来实现一次多行的加入
                         If FMain.ChAddAll.Checked Then Ld = 0
                         For Fi As Integer = Ld To FMain.LVAdd.Items.Count - 1
                             If Not FMain.ChAddAll.Checked Then
                                 With FMain.LVAdd.Items(Fi)
-                                    Rclo = .SubItems(0).Text
-                                    pos4Ret = .SubItems(1).Text
+                                    MatchStr = .SubItems(0).Text
+                                    NewStr = .SubItems(1).Text
                                 End With
                             Else
-                                Rclo = "0"
-                                pos4Ret = FMain.LVAdd.Items(Fi).SubItems(1).Text
+                                MatchStr = "0"
+                                NewStr = FMain.LVAdd.Items(Fi).SubItems(1).Text
                             End If
                             ' LVAdd line numbers are 1-based. LineNo counts the lines already
                             ' read, so the first line matches "1".
-                            If (Rclo = LineNo + 1 Or FMain.ChAddAll.Checked) Then '实现一次多行
+                            If (MatchStr = LineNo + 1 Or FMain.ChAddAll.Checked) Then '实现一次多行
                                 '此处处理下插入数据条中置\r的情况
-                                SERds = False
-                                If InStr(pos4Ret, "\r") <> 0 Then
-                                    SERds = True
+                                OwnLine = False
+                                If InStr(NewStr, "\r") <> 0 Then
+                                    OwnLine = True
                                     ' A "\r" anywhere in the inserted text is removed. It makes
                                     ' the text go on its own line instead of being joined with a
                                     ' space.
-                                    pos4Ret = Replace(pos4Ret, "\r", "")
+                                    NewStr = Replace(NewStr, "\r", "")
                                 End If
                                 If FMain.OpAddHead.Checked Then
-                                    If SERds Then '空行要加上\r\n 否则就会连着上一行的内容
-                                        LineStr = (pos4Ret & vbCrLf & LineStr)
+                                    If OwnLine Then '空行要加上\r\n 否则就会连着上一行的内容
+                                        LineStr = (NewStr & vbCrLf & LineStr)
                                     Else
-                                        LineStr = (pos4Ret & " " & LineStr)
+                                        LineStr = (NewStr & " " & LineStr)
                                     End If
                                 ElseIf FMain.OpAddEnd.Checked Then
-                                    If SERds Then '空行要加上\r\n 否则就会连着下一行的内容
-                                        LineStr = LineStr & vbCrLf & pos4Ret
+                                    If OwnLine Then '空行要加上\r\n 否则就会连着下一行的内容
+                                        LineStr = LineStr & vbCrLf & NewStr
                                     Else
-                                        LineStr = LineStr & " " & pos4Ret
+                                        LineStr = LineStr & " " & NewStr
                                     End If
                                 Else
                                     Dim DNow As Date = Now
                                     ' Pos runs from 0 to Len. A value of 0 or 1 puts the text
                                     ' before the line; otherwise it goes after character Pos.
                                     Pos = Int(Rnd(DNow.Second) * Len(LineStr) + 0.5)
-                                    If SERds Then
+                                    If OwnLine Then
                                         If Pos <= 1 Then
-                                            LineStr = (pos4Ret & vbCrLf & LineStr)
+                                            LineStr = (NewStr & vbCrLf & LineStr)
                                         Else '段中随机下 应插在中间
-                                            LineStr = Left(LineStr, Pos) & vbCrLf & pos4Ret & vbCrLf & Mid(LineStr, Pos + 1)
+                                            LineStr = Left(LineStr, Pos) & vbCrLf & NewStr & vbCrLf & Mid(LineStr, Pos + 1)
                                         End If
                                     Else
                                         If Pos <= 1 Then
-                                            LineStr = (pos4Ret & " " & LineStr)
+                                            LineStr = (NewStr & " " & LineStr)
                                         Else '段中随机下 应插在中间
-                                            LineStr = Left(LineStr, Pos) & " " & pos4Ret & " " & Mid(LineStr, Pos + 1)
+                                            LineStr = Left(LineStr, Pos) & " " & NewStr & " " & Mid(LineStr, Pos + 1)
                                         End If
                                     End If
                                 End If
@@ -245,9 +245,9 @@ Module 通用
                                     ' Ld moves past the matched entry, and earlier entries are
                                     ' never checked again. LVAdd rows must therefore be in
                                     ' ascending line order, or some are skipped. Once the last row
-                                    ' is used, i stops all further scanning.
+                                    ' is used, AllUsed stops all further scanning.
                                     Ld = Fi + 1
-                                    If Fi = FMain.LVAdd.Items.Count - 1 Then i = True
+                                    If Fi = FMain.LVAdd.Items.Count - 1 Then AllUsed = True
                                     Exit For
                                 Else
                                     Exit For
@@ -266,20 +266,20 @@ Module 通用
                         End If
                         For Fi As Integer = 0 To Rc
                             With FMain.LV.Items(Fi)
-                                Rclo = .SubItems(1).Text
-                                pos4Ret = .SubItems(2).Text
+                                MatchStr = .SubItems(1).Text
+                                NewStr = .SubItems(2).Text
                             End With
                             '行号没给 或者只给了查找串
                             If FMain.ChRex.Checked Then
                                 ' DoneSLine is preset to the replacement before SearchStr. It is
-                                ' read back as the new line only when Ret14 comes back True.
-                                DoneSLine = pos4Ret
-                                SearchStr(LineStr, Rclo, Ret14, Not FMain.ChCase.Checked, False, 7) '不去查找正则匹配的插入
-                                If Ret14 Then LineStr = DoneSLine
+                                ' read back as the new line only when Found comes back True.
+                                DoneSLine = NewStr
+                                SearchStr(LineStr, MatchStr, Found, Not FMain.ChCase.Checked, False, 7) '不去查找正则匹配的插入
+                                If Found Then LineStr = DoneSLine
                             ElseIf FMain.ChW.Checked Then
-                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, -1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
+                                LineStr = Replace(LineStr, MatchStr, NewStr, 1, -1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
                             Else
-                                LineStr = Replace(LineStr, Rclo, pos4Ret, 1, 1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
+                                LineStr = Replace(LineStr, MatchStr, NewStr, 1, 1, If(FMain.ChCase.Checked, CompareMethod.Binary, CompareMethod.Text))
                             End If
                         Next
                     End If
@@ -295,19 +295,19 @@ LineOver:
         TempStrRead.Close()
         If Not Abort And InStr(Nums, 0 & vbCr) And Not FMain.ChHead.Checked And Not FMain.ChEnd.Checked And Not FMain.ChAddAll.Checked Then
             With FMain.LVAdd.Items(Rc + 1)
-                pos4Ret = .SubItems(1).Text
+                NewStr = .SubItems(1).Text
             End With
             If FMain.OpAddHead.Checked Then
-                RtnStr = (pos4Ret & " " & RtnStr)
+                RtnStr = (NewStr & " " & RtnStr)
             ElseIf FMain.OpAddEnd.Checked Then
-                RtnStr = (RtnStr & " " & pos4Ret)
+                RtnStr = (RtnStr & " " & NewStr)
             Else
                 Dim DNow As Date = Now
                 Pos = Int(Rnd(DNow.Second) * Len(RtnStr) + 0.5)
                 If Pos <= 1 Then
-                    RtnStr = (pos4Ret & " " & RtnStr)
+                    RtnStr = (NewStr & " " & RtnStr)
                 Else '段中随机下 应插在中间
-                    RtnStr = Left(RtnStr, Pos) & " " & pos4Ret & " " & Mid(RtnStr, Pos + 1)
+                    RtnStr = Left(RtnStr, Pos) & " " & NewStr & " " & Mid(RtnStr, Pos + 1)
                 End If
             End If
             HasDoneStr &= RtnStr & vbCrLf
@@ -832,7 +832,7 @@ LabV3:
     ''' <returns>处理后的文本</returns>
     ''' <remarks></remarks>
     Public Function DeleteRows(ByVal s As String, Optional ByVal sFileForDelete As String = "", Optional ByRef DelC As Long = 0) As String
-        Dim Row() As String, Cc As String, L1 As Long, L2 As Integer, i As Long, Ecdl As String, CRC As Boolean, Ly1 As Boolean
+        Dim Row() As String, Cc As String, L1 As Long, L2 As Integer, i As Long, Ecdl As String, Found As Boolean, PrevBlank As Boolean
         Dim Kks As Long, ll4 As Long, r1 As Long, r2 As Long
         '将文本分割为数组 方便处理删除行
         Row = Split(s, vbCrLf)
@@ -840,13 +840,13 @@ LabV3:
         L2 = UBound(Row)
         If FMain.Op1.Checked Then '单空行删除
             For L1 = 0 To L2
-                ' Ly1 is set when the line before was blank, so the first blank line of each run
-                ' is dropped: a lone blank line goes and a longer run keeps one line less.
-                If Trim(Row(L1)) = "" And Not Ly1 Then
-                    Ly1 = True
+                ' PrevBlank is set when the line before was blank, so the first blank line of each
+                ' run is dropped: a lone blank line goes and a longer run keeps one line less.
+                If Trim(Row(L1)) = "" And Not PrevBlank Then
+                    PrevBlank = True
                 Else
                     HasDoneStr &= Row(L1) & vbCrLf
-                    Ly1 = Trim(Row(L1)) = ""
+                    PrevBlank = Trim(Row(L1)) = ""
                 End If
             Next
         ElseIf FMain.OP2.Checked Then '末尾空行删除
@@ -955,12 +955,12 @@ LabV3:
                 Next
             End If
         ElseIf FMain.Op8.Checked Or FMain.Op17.Checked Then '删除包含指定内容的行，此行不留 通配符
-            CRC = False
+            Found = False
             ' Op17 tests the whole text. It deletes the file when the text matches, or when it
             ' does not match if ChContEx is set. HasDoneStr stays empty.
             If FMain.Op17.Checked Then
-                SearchStr(s, FMain.TDelete5.Text, CRC, Not FMain.ChCase.Checked, True, 7) '查找包含字符串的文
-                If CRC Then
+                SearchStr(s, FMain.TDelete5.Text, Found, Not FMain.ChCase.Checked, True, 7) '查找包含字符串的文
+                If Found Then
                     If Not FMain.ChContEx.Checked Then
                         On Error Resume Next
                         System.IO.File.Delete(sFileForDelete)
@@ -976,9 +976,9 @@ LabV3:
             Else
                 For i = 0 To L2
                     DoneSLine = ""
-                    CRC = False
-                    SearchStr(Row(i), FMain.TDelete4.Text, CRC, Not FMain.ChCase.Checked, False, 7) '查找包含字符串的文本做行删除
-                    If CRC Then
+                    Found = False
+                    SearchStr(Row(i), FMain.TDelete4.Text, Found, Not FMain.ChCase.Checked, False, 7) '查找包含字符串的文本做行删除
+                    If Found Then
                         ' A matching line is written as the text SearchStr left in DoneSLine.
                         ' ChDelEx keeps only matching lines and drops the rest.
                         If (Not FMain.ChDelRow.Checked) Or FMain.ChDelEx.Checked Then
