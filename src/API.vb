@@ -1,11 +1,11 @@
 ''' <summary>
 ''' Shared state used by the forms. HasDoneStr carries each step's text between ReadTxt, DeleteRows,
-''' MySpitTxt and SaveTxt.
+''' MySplitTxt and SaveTxt.
 ''' </summary>
 Module 通用
     Public objWordP
     Private WordP
-    Public SplitTye As Integer
+    Public SplitType As Integer
     Public ReturnRexStr As String
     Public objWordDoc
     Private WordDoc
@@ -124,7 +124,7 @@ Module 通用
                     GoTo LineOver
                 ElseIf FMain.CmbReplType.SelectedIndex = 5 Then
                     TempStrRead.Close()
-                    MySpitTxt(HasDoneStr, strFilePath, FMain.LOut.Text, SplitTye)
+                    MySplitTxt(HasDoneStr, strFilePath, FMain.LOut.Text, SplitType)
                     GoTo LineOver
                 ElseIf FMain.CmbReplType.SelectedIndex = 7 Then
                     TempStrRead.Close()
@@ -345,7 +345,7 @@ LineOver:
         C = i / FMain.TRows.Text + 0.5
         For Fi = 0 To UBound(a)
             If FMain.CmbReplType.SelectedIndex = 4 Then
-                If FMain.ChVerticel.Checked Then
+                If FMain.ChVertical.Checked Then
                     For B = 0 To C - 1
                         On Error Resume Next
                         ' Row Fi takes a(Fi), a(Fi+TRows), a(Fi+2*TRows) and so on. An index past
@@ -422,46 +422,46 @@ LabTR:
     ''' </summary>
     ''' <param name="SourceFile">要编码的文件。</param>
     ''' <param name="OutFile">生成的文件</param>
-    ''' <param name="Endcodeing">编码</param>
+    ''' <param name="Encoding">编码</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function TxtConvertEncoding(ByVal SourceFile As String, ByVal OutFile As String, Optional ByVal Endcodeing As String = "Utf-8") As Boolean
+    Public Function TxtConvertEncoding(ByVal SourceFile As String, ByVal OutFile As String, Optional ByVal Encoding As String = "Utf-8") As Boolean
         ' The text options (Chinese, width, case) keep the system default encoding for output and
         ' only change the text line by line.
-        Dim strText As String, BaseEndCode As System.Text.Encoding = System.Text.Encoding.Default, i As Integer
-        If Endcodeing = "ANSI" Then
+        Dim strText As String, BaseEncoding As System.Text.Encoding = System.Text.Encoding.Default, i As Integer
+        If Encoding = "ANSI" Then
             ' "ANSI" is the system's default code page.
-            BaseEndCode = System.Text.Encoding.Default
-        ElseIf Endcodeing = "Unicode" Then
-            BaseEndCode = System.Text.Encoding.Unicode
-        ElseIf Endcodeing = "Unicode big endian" Then
-            BaseEndCode = System.Text.Encoding.BigEndianUnicode
-        ElseIf Endcodeing = "Utf-8" Then
+            BaseEncoding = System.Text.Encoding.Default
+        ElseIf Encoding = "Unicode" Then
+            BaseEncoding = System.Text.Encoding.Unicode
+        ElseIf Encoding = "Unicode big endian" Then
+            BaseEncoding = System.Text.Encoding.BigEndianUnicode
+        ElseIf Encoding = "Utf-8" Then
             ' Encoding.UTF8 writes a byte order mark at the start of the file.
-            BaseEndCode = System.Text.Encoding.UTF8
-        ElseIf Endcodeing = "中文简体" Then
-        ElseIf Endcodeing = "中文繁体" Then
+            BaseEncoding = System.Text.Encoding.UTF8
+        ElseIf Encoding = "中文简体" Then
+        ElseIf Encoding = "中文繁体" Then
         End If
         Dim StrRead As System.IO.StreamReader = New System.IO.StreamReader(SourceFile, System.Text.Encoding.Default)
-        Dim StrWriter As System.IO.StreamWriter = New System.IO.StreamWriter(OutFile, False, BaseEndCode)
+        Dim StrWriter As System.IO.StreamWriter = New System.IO.StreamWriter(OutFile, False, BaseEncoding)
         strText = StrRead.ReadToEnd
         StrRead.Close()
         Dim StrArry() As String = Split(strText, vbCrLf)
         For i = 0 To UBound(StrArry)
 GoRT:
-            If Endcodeing = "中文简体" Then
+            If Encoding = "中文简体" Then
                 StrArry(i) = StrConv(StrArry(i), LanguageTo.SimplifiedChinese)
-            ElseIf Endcodeing = "中文繁体" Then
+            ElseIf Encoding = "中文繁体" Then
                 StrArry(i) = StrConv(StrArry(i), LanguageTo.TraditionnalChinese)
-            ElseIf Endcodeing = "半角" Then
+            ElseIf Encoding = "半角" Then
                 ' The Strings. prefix is required because this module's own StrConv hides the
                 ' library one.
                 StrArry(i) = Strings.StrConv(StrArry(i), VbStrConv.Narrow)
-            ElseIf Endcodeing = "全角" Then
+            ElseIf Encoding = "全角" Then
                 StrArry(i) = Strings.StrConv(StrArry(i), VbStrConv.Wide)
-            ElseIf Endcodeing = "全小写" Then
+            ElseIf Encoding = "全小写" Then
                 StrArry(i) = Strings.StrConv(StrArry(i), VbStrConv.Lowercase)
-            ElseIf Endcodeing = "全大写" Then
+            ElseIf Encoding = "全大写" Then
                 StrArry(i) = Strings.StrConv(StrArry(i), VbStrConv.Uppercase)
             End If
             On Error Resume Next
@@ -654,10 +654,10 @@ LabTR:
     ''' <param name="Outdir">输出文件的结果目录</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function MySpitTxt(ByVal SourceStr As String, ByVal Filename As String, ByVal Outdir As String, Optional ByVal SplitTpye As Integer = 2) As Boolean
+    Public Function MySplitTxt(ByVal SourceStr As String, ByVal Filename As String, ByVal Outdir As String, Optional ByVal SplitType As Integer = 2) As Boolean
         '2 按分行请求分行 1指定符号分 3按字换的
         Dim Rc As Long, Fi As Long, FileLength As Long
-        Dim TempStr As String, a() As String, B As Long, CourrentStr As String, i As Integer
+        Dim TempStr As String, a() As String, B As Long, CurrentStr As String, i As Integer
         Dim bData() As Byte
         Dim bFileStream, bFileStream2 As System.IO.FileStream
         Dim bBinaryReader As System.IO.BinaryReader
@@ -669,7 +669,7 @@ LabTR:
         '用文件的本名来做文件夹名字 再隔开
         Rc = InStrRev(Filename, "\")
         Filename = Mid(Filename, Rc + 1)
-        If SplitTpye = 4 Then
+        If SplitType = 4 Then
             ' Type 4 writes a single file directly in Outdir, named with the prefix and the full
             ' source name including extension. Other types write to Outdir\name\name_分割1.txt,
             ' _分割2.txt and so on.
@@ -684,48 +684,48 @@ LabTR:
                 MakeSureDirectoryPathExists(Outdir & "\" & Filename & "\")
             End If
             Outdir &= "\" & Filename & "\" & Filename & "_分割"
-            If SplitTpye <> 5 And SplitTpye <> 1 Then
+            If SplitType <> 5 And SplitType <> 1 Then
                 a = Split(HasDoneStr, vbCrLf)
                 Rc = UBound(a)
             End If
         End If
-        Select Case SplitTpye
+        Select Case SplitType
             Case 1
                 ' Cases 1 to 4 consume the module-level HasDoneStr, shortening it as they go.
-                Pos = InStr(HasDoneStr, FMain.TSpit.Text)
+                Pos = InStr(HasDoneStr, FMain.TSplit.Text)
                 Do While (Pos <> 0)
                     FMain.Text = FMain.Tag & "  已分切" & B
                     ' Each piece ends with the delimiter. For example, "ab|cd|e" split on "|"
                     ' gives "ab|" first and leaves "cd|e".
-                    CourrentStr = Left(HasDoneStr, Pos - 1 + Len(FMain.TSpit.Text))
-                    HasDoneStr = Mid(HasDoneStr, Pos + Len(FMain.TSpit.Text))
-                    SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
+                    CurrentStr = Left(HasDoneStr, Pos - 1 + Len(FMain.TSplit.Text))
+                    HasDoneStr = Mid(HasDoneStr, Pos + Len(FMain.TSplit.Text))
+                    SaveTxt(Outdir & B & ".txt", CurrentStr, "Utf-8")
                     B += 1
-                    Pos = InStr(HasDoneStr, FMain.TSpit.Text)
+                    Pos = InStr(HasDoneStr, FMain.TSplit.Text)
                 Loop
                 SaveTxt(Outdir & B & ".txt", HasDoneStr, "Utf-8")
             Case 2
                 For i = 0 To Rc
-                    CourrentStr &= a(i) & vbCrLf
+                    CurrentStr &= a(i) & vbCrLf
                     Fi += 1 '行数加1 当行数到阈值时分行开始
                     ' Every TSToken lines go to one numbered file. Leftover lines are saved only
                     ' if they hold more than one character.
                     If Fi >= Val(FMain.TSToken.Text) Then
                         FMain.Text = FMain.Tag & "  正在处理" & (i + 1) & "/" & (Rc + 1) & "，已分切" & B
-                        SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
+                        SaveTxt(Outdir & B & ".txt", CurrentStr, "Utf-8")
                         Fi = 0
-                        CourrentStr = ""
+                        CurrentStr = ""
                         B += 1
                     End If
                 Next
-                If Len(CourrentStr) > 1 Then
-                    SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
+                If Len(CurrentStr) > 1 Then
+                    SaveTxt(Outdir & B & ".txt", CurrentStr, "Utf-8")
                 End If
             Case 3
 LabV3:
                 FMain.Text = FMain.Tag & "  已分切" & B
-                CourrentStr = Left(HasDoneStr, FMain.TSToken.Text)
-                SaveTxt(Outdir & B & ".txt", CourrentStr, "Utf-8")
+                CurrentStr = Left(HasDoneStr, FMain.TSToken.Text)
+                SaveTxt(Outdir & B & ".txt", CurrentStr, "Utf-8")
                 B += 1
                 HasDoneStr = Mid(HasDoneStr, FMain.TSToken.Text + 1)
                 If HasDoneStr = vbCrLf Or Len(HasDoneStr) > 0 Then GoTo LabV3
@@ -735,10 +735,10 @@ LabV3:
                     On Error Resume Next
                     ' This rewraps the text into lines of TSToken characters. Existing line breaks
                     ' count as characters.
-                    CourrentStr &= Mid(HasDoneStr, Fi, FMain.TSToken.Text) & vbCrLf
+                    CurrentStr &= Mid(HasDoneStr, Fi, FMain.TSToken.Text) & vbCrLf
                     Fi += FMain.TSToken.Text
                 Loop While Fi <= Len(HasDoneStr)
-                SaveTxt(Outdir, CourrentStr, "Utf-8")
+                SaveTxt(Outdir, CurrentStr, "Utf-8")
             Case 5 '按大小 字面上 50.00KB就近似50KB了 实际是正好整的
                 '注意程序中的计数单位是字节
                 Pos = 0

@@ -26,13 +26,13 @@ Partial Class FMain
         Me.CmbConvert = New System.Windows.Forms.ComboBox()
         Me.LSplit = New System.Windows.Forms.Label()
         Me.CmbSplit = New System.Windows.Forms.ComboBox()
-        Me.LSpit = New System.Windows.Forms.Label()
-        Me.TSpit = New System.Windows.Forms.TextBox()
+        Me.LSplitChar = New System.Windows.Forms.Label()
+        Me.TSplit = New System.Windows.Forms.TextBox()
         Me.LSToken = New System.Windows.Forms.Label()
         Me.TSToken = New System.Windows.Forms.TextBox()
         Me.LRows = New System.Windows.Forms.Label()
         Me.TRows = New System.Windows.Forms.TextBox()
-        Me.ChVerticel = New System.Windows.Forms.CheckBox()
+        Me.ChVertical = New System.Windows.Forms.CheckBox()
         Me.PInsert = New System.Windows.Forms.FlowLayoutPanel()
         Me.LInsert = New System.Windows.Forms.Label()
         Me.TAddRow = New System.Windows.Forms.TextBox()
@@ -179,11 +179,11 @@ Partial Class FMain
         Me.CmbSplit.Width = 260
         Me.CmbSplit.Items.AddRange(New Object() {"1 按分割符", "2 按行数", "3 按字数", "4 按字数重新分段", "5 按大小(KB)"})
         Me.CmbSplit.SelectedIndex = 1
-        Me.LSpit.Name = "LSpit"
-        Me.LSpit.AutoSize = True
-        Me.LSpit.Text = "分割符:"
-        Me.TSpit.Name = "TSpit"
-        Me.TSpit.Text = "|"
+        Me.LSplitChar.Name = "LSplitChar"
+        Me.LSplitChar.AutoSize = True
+        Me.LSplitChar.Text = "分割符:"
+        Me.TSplit.Name = "TSplit"
+        Me.TSplit.Text = "|"
         Me.LSToken.Name = "LSToken"
         Me.LSToken.AutoSize = True
         Me.LSToken.Text = "行数/字数/KB:"
@@ -194,9 +194,9 @@ Partial Class FMain
         Me.LRows.Text = "合并分列 每行项数:"
         Me.TRows.Name = "TRows"
         Me.TRows.Text = "3"
-        Me.ChVerticel.Name = "ChVerticel"
-        Me.ChVerticel.AutoSize = True
-        Me.ChVerticel.Text = "竖排(上为行数)"
+        Me.ChVertical.Name = "ChVertical"
+        Me.ChVertical.AutoSize = True
+        Me.ChVertical.Text = "竖排(上为行数)"
         Me.PInsert.Name = "PInsert"
         Me.PInsert.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PInsert.Size = New System.Drawing.Size(440, 220)
@@ -402,7 +402,7 @@ Partial Class FMain
         Me.PTop.Controls.AddRange(New System.Windows.Forms.Control() {Me.BSrc, Me.LSrc, Me.BOut, Me.LOut, Me.CmbReplType, Me.BStart, Me.BStop})
         Me.PMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.PReplace, Me.PConvert, Me.PInsert, Me.PAddLine, Me.PDelete})
         Me.PReplace.Controls.AddRange(New System.Windows.Forms.Control() {Me.LReplace, Me.BImport, Me.ChW, Me.ChRex, Me.ChCase, Me.LV})
-        Me.PConvert.Controls.AddRange(New System.Windows.Forms.Control() {Me.LEncode, Me.CmbEncode, Me.LConvert, Me.CmbConvert, Me.LSplit, Me.CmbSplit, Me.LSpit, Me.TSpit, Me.LSToken, Me.TSToken, Me.LRows, Me.TRows, Me.ChVerticel})
+        Me.PConvert.Controls.AddRange(New System.Windows.Forms.Control() {Me.LEncode, Me.CmbEncode, Me.LConvert, Me.CmbConvert, Me.LSplit, Me.CmbSplit, Me.LSplitChar, Me.TSplit, Me.LSToken, Me.TSToken, Me.LRows, Me.TRows, Me.ChVertical})
         Me.PInsert.Controls.AddRange(New System.Windows.Forms.Control() {Me.LInsert, Me.TAddRow, Me.LAddText, Me.TAddText, Me.BAdd, Me.LVAdd, Me.OpAddHead, Me.OpAddEnd, Me.OpAddRnd, Me.ChAddAll, Me.ChHead, Me.ChEnd, Me.TAdd})
         Me.PAddLine.Controls.AddRange(New System.Windows.Forms.Control() {Me.LAddLine, Me.OpAdd1, Me.OpAdd2, Me.OpAdd3, Me.OpAdd4, Me.OpAdd5, Me.OpAdd6, Me.OpAdd7, Me.OpAdd8, Me.OpAdd9, Me.OpAdd10, Me.OpAdd11, Me.OpAdd12, Me.LAdd1, Me.TAdd1, Me.LAdd2, Me.TAdd2, Me.LAdd3, Me.TAdd3, Me.LAdd4, Me.TAdd4})
         Me.PDelete.Controls.AddRange(New System.Windows.Forms.Control() {Me.LDelete, Me.Op1, Me.OP2, Me.Op3, Me.Op4, Me.Op5, Me.Op6, Me.TDeleteRows, Me.ChRevert, Me.Op7, Me.TDelete2, Me.TDelete3, Me.Op8, Me.TDelete4, Me.ChDelRow, Me.ChDelEx, Me.Op9, Me.Op10, Me.Op11, Me.Op12, Me.Op13, Me.Op14, Me.Op15, Me.Op16, Me.Op17, Me.TDelete5, Me.ChContEx, Me.Op18, Me.TDeleteW, Me.ChReserve, Me.ChByte})
@@ -434,13 +434,13 @@ Partial Class FMain
     Friend WithEvents CmbConvert As System.Windows.Forms.ComboBox
     Friend WithEvents LSplit As System.Windows.Forms.Label
     Friend WithEvents CmbSplit As System.Windows.Forms.ComboBox
-    Friend WithEvents LSpit As System.Windows.Forms.Label
-    Friend WithEvents TSpit As System.Windows.Forms.TextBox
+    Friend WithEvents LSplitChar As System.Windows.Forms.Label
+    Friend WithEvents TSplit As System.Windows.Forms.TextBox
     Friend WithEvents LSToken As System.Windows.Forms.Label
     Friend WithEvents TSToken As System.Windows.Forms.TextBox
     Friend WithEvents LRows As System.Windows.Forms.Label
     Friend WithEvents TRows As System.Windows.Forms.TextBox
-    Friend WithEvents ChVerticel As System.Windows.Forms.CheckBox
+    Friend WithEvents ChVertical As System.Windows.Forms.CheckBox
     Friend WithEvents PInsert As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents LInsert As System.Windows.Forms.Label
     Friend WithEvents TAddRow As System.Windows.Forms.TextBox

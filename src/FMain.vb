@@ -32,8 +32,8 @@ Public Class FMain
         ReadType = "读取文件"
         DelC = 0
         Abort = False
-        SplitTye = CmbSplit.SelectedIndex + 1
-        '先取得所有文件名 SaveTxt和MySpitTxt也会调用Dir
+        SplitType = CmbSplit.SelectedIndex + 1
+        '先取得所有文件名 SaveTxt和MySplitTxt也会调用Dir
         For Each FilePath As String In IO.Directory.GetFiles(LSrc.Text, "*.txt")
             Application.DoEvents()
             If Abort Then Exit For
@@ -50,7 +50,7 @@ Public Class FMain
                     If CmbReplType.SelectedIndex = 7 Then
                         MyAddTxt(HasDoneStr, SrcFile, DestFile)
                     ElseIf CmbReplType.SelectedIndex <> 5 And Not (CmbReplType.SelectedIndex = 3 And (Op17.Checked Or Op18.Checked And Not ChReserve.Checked)) Then
-                        '分割文件由MySpitTxt保存 删除文件时不输出
+                        '分割文件由MySplitTxt保存 删除文件时不输出
                         SaveTxt(DestFile, HasDoneStr, "Utf-8")
                     End If
             End Select

@@ -4,7 +4,7 @@ Public Class SplitTests
     Private Sub Split(ByVal Way As Integer, ByVal Token As String, ByVal ParamArray Lines As String())
         F.CmbSplit.SelectedIndex = Way - 1
         F.TSToken.Text = Token
-        F.TSpit.Text = ","
+        F.TSplit.Text = ","
         Source("a.txt", Lines)
         Start(5)
     End Sub
