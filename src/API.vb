@@ -222,10 +222,9 @@ Module 通用
                                         LineStr = LineStr & " " & NewStr
                                     End If
                                 Else
-                                    Dim DNow As Date = Now
                                     ' Pos runs from 0 to Len. A value of 0 or 1 puts the text
                                     ' before the line; otherwise it goes after character Pos.
-                                    Pos = Int(Rnd(DNow.Second) * Len(LineStr) + 0.5)
+                                    Pos = Int(Rnd(Now.Second) * Len(LineStr) + 0.5)
                                     If OwnLine Then
                                         If Pos <= 1 Then
                                             LineStr = (NewStr & vbCrLf & LineStr)
@@ -302,8 +301,7 @@ LineOver:
             ElseIf FMain.OpAddEnd.Checked Then
                 RtnStr = (RtnStr & " " & NewStr)
             Else
-                Dim DNow As Date = Now
-                Pos = Int(Rnd(DNow.Second) * Len(RtnStr) + 0.5)
+                Pos = Int(Rnd(Now.Second) * Len(RtnStr) + 0.5)
                 If Pos <= 1 Then
                     RtnStr = (NewStr & " " & RtnStr)
                 Else '段中随机下 应插在中间
@@ -324,7 +322,7 @@ LineOver:
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function SaveTxt(ByVal strFilePath As String, ByVal strText As String, ByVal TempENG As String) As Boolean
-        Dim Rc As Long, Fi As Integer, i As Long
+        Dim Rc As Long, Fi As Integer
         ' Any existing file is deleted first, so the output never keeps old content.
         If Dir(strFilePath) <> "" Then '防止末尾出现空白行 删除源文件 保证新文件全新
             System.IO.File.Delete(strFilePath)
@@ -338,11 +336,9 @@ LineOver:
         a = Split(strText, vbCrLf)
         TempSaveStr = "" '清空
         Rc = 0
-        C = UBound(a) + 1
-        i = C
         ' C is the number of items per row in vertical mode, rounded. For example, 10 items with
         ' TRows 3 give 10 / 3 + 0.5 = 3.83, stored as 4.
-        C = i / FMain.TRows.Text + 0.5
+        C = (UBound(a) + 1) / FMain.TRows.Text + 0.5
         For Fi = 0 To UBound(a)
             If FMain.CmbReplType.SelectedIndex = 4 Then
                 If FMain.ChVertical.Checked Then
